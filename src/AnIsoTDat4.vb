@@ -82,7 +82,10 @@ Partial Public Class AnIsoTDat4
         ' MDatStore reads Dtx, so it must hold the table of the material being displayed.
         Dtx = Dt
 
+        ' Under Mono, binding while the columns size to all cells throws, so size them after binding.
+        DataGrid1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
         DataGrid1.DataSource = Dtx
+        DataGrid1.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         DataGrid1.FirstDisplayedScrollingRowIndex = Inum        ' 最初に表示される行の設定
         DataGrid1.FirstDisplayedScrollingColumnIndex = Jnum     ' 最初に表示される列の設定
     End Sub
