@@ -131,13 +131,12 @@ Partial Public Class AnIsoTDat4
         Dim ClmSplit As Char() = {Microsoft.VisualBasic.Chr(9), ","c} '列の区切り文字（後は追加で変更可能）
 
         'copy and paste
-        If Not (Clipboard.GetDataObject.GetDataPresent(DataFormats.Text)) Then  ' Clipboard の　text　判断
+        If Not (Clipboard.ContainsData(DataFormats.Text)) Then  ' Clipboard の　text　判断
             MsgBox("クリップボードのデータ形式が違います！", , "データエラー")
             Exit Sub
         End If
-        ' Strip LF so CRLF line ends leave only CR, the single row separator used by the split
-        ' below.
-        RowStr = Clipboard.GetText().Replace(Chr(10), "")                    ' 貼り付けた文字列
+        ' Turn CRLF and LF line ends into CR, the single row separator used by the split below.
+        RowStr = Clipboard.GetText().Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)  ' 貼り付けた文字列
 
         Datastrs = RowStr.Split(Rowsplit)  '貼り付けたものを区分ごとに分割し、datastrsへ格納
         Lent = Datastrs.Length '行数の把握（貼り付けた区分数を把握）
@@ -232,6 +231,7 @@ Partial Public Class AnIsoTDat4
     Private Sub DataGrid1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGrid1.KeyDown
         If (e.Modifiers And Keys.Control) = Keys.Control Then
             If e.KeyCode = Keys.V Then
+                DataGrid1.CancelEdit()      ' Mono の編集開始による貼り付けを取り消す
                 PasteTreat()
 
             End If
