@@ -1,9 +1,5 @@
 Public Class ClipboardTests
 
-    Private Function Row(ByVal f4 As AnIsoTDat4, ByVal i As Integer) As String
-        Return String.Join("|", Enumerable.Range(0, 6).Select(Function(j) Grid(f4)(j, i).Value))
-    End Function
-
     <Fact>
     Sub CopyGivesSelectedCellsTabSeparated()
         Dim f4 = Start("3")

@@ -28,8 +28,7 @@ Public Class ScreenTests
         Assert.Equal("材料番号 1", Ctl(Of Label)(f4, "Label2").Text)
         Assert.Equal("1.5", Ctl(Of TextBox)(f4, "TextBox1").Text)
         Assert.Equal(2, CType(Grid(f4).DataSource, DataTable).Rows.Count)
-        Assert.Equal({" 2", " .25", " 3", " 4", " 5", " 600"},
-                     Enumerable.Range(0, 6).Select(Function(j) Grid(f4)(j, 1).Value))
+        Assert.Equal(" 2| .25| 3| 4| 5| 600", Row(f4, 1))
     End Sub
 
     <Fact>

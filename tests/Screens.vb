@@ -33,6 +33,11 @@ Module Screens
         Return Ctl(Of DataGridView)(f, "DataGrid1")
     End Function
 
+    ' The cells of grid row i, joined by "|".
+    Function Row(ByVal f As Form, ByVal i As Integer) As String
+        Return String.Join("|", Enumerable.Range(0, 6).Select(Function(j) Grid(f)(j, i).Value))
+    End Function
+
     ' Runs act, closes the message box that it shows and returns the box's text.
     Function MsgText(ByVal act As Action) As String
         Dim text As String = Nothing
