@@ -41,7 +41,7 @@ Partial Public Class AnIsoTDat1
         Dim k, Ndiv As Integer
 
         Nmat = Divs.Length      ' 材料数
-        ReDim Preserve NMdiv(Nmat)
+        ReDim NMdiv(Nmat)
         ReDim Preserve Rou(Nmat)
         For k = 1 To Nmat
             NMdiv(k) = CInt(Divs(k - 1))
