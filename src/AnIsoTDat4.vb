@@ -135,6 +135,10 @@ Partial Public Class AnIsoTDat4
             MsgBox("クリップボードのデータ形式が違います！", , "データエラー")
             Exit Sub
         End If
+        If Not IsNumeric(TextBox1.Text) Then                    ' 密度が数値でなければ格納しない
+            MsgBox("密度が数値ではありません！", , "データエラー")
+            Exit Sub
+        End If
         ' Turn CRLF and LF line ends into CR, the single row separator used by the split below.
         RowStr = Clipboard.GetText().Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)  ' 貼り付けた文字列
 
@@ -196,6 +200,10 @@ Partial Public Class AnIsoTDat4
     ' 
     '*************************************************************************
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If Not IsNumeric(TextBox1.Text) Then                    ' 密度が数値でなければ格納しない
+            MsgBox("密度が数値ではありません！", , "データエラー")
+            Exit Sub
+        End If
         MDatStore(KSmat)        ' データを配列に格納
 
         ' After the last material, control returns to AnIsoTDat1.

@@ -40,6 +40,10 @@ Public Class ClipboardTests
         Assert.Equal(" 1|8| 0| 0| 0| 0", Row(f4, 0))
         Assert.Equal(1, KdataChange)
 
+        Ctl(Of TextBox)(f4, "TextBox1").Text = "abc"
+        Assert.Equal("密度が数値ではありません！", MsgText(AddressOf Ctl(Of Button)(f4, "Button4").PerformClick))
+        Assert.Equal(" 1|8| 0| 0| 0| 0", Row(f4, 0))
+
         Clipboard.Clear()
         Assert.Equal("クリップボードのデータ形式が違います！", MsgText(AddressOf Ctl(Of Button)(f4, "Button4").PerformClick))
         Assert.Equal(" 1|8| 0| 0| 0| 0", Row(f4, 0))

@@ -34,9 +34,13 @@ Public Class ScreenTests
     <Fact>
     Sub SetStoresEachMaterialThenReturnsAndKeepsValues()
         Dim f4 = Start("3,2")
-        Ctl(Of TextBox)(f4, "TextBox1").Text = "7.8"
         Grid(f4)(1, 2).Value = "0.5"
         Grid(f4)(5, 0).Value = "450"
+        Ctl(Of TextBox)(f4, "TextBox1").Text = ""
+        Assert.Equal("密度が数値ではありません！", MsgText(AddressOf Ctl(Of Button)(f4, "Button1").PerformClick))
+        Assert.Equal("材料番号 1", Ctl(Of Label)(f4, "Label2").Text)
+
+        Ctl(Of TextBox)(f4, "TextBox1").Text = "7.8"
 
         Ctl(Of Button)(f4, "Button1").PerformClick()
         Assert.Equal(7.8F, Rou(1))
