@@ -124,7 +124,7 @@ Partial Public Class AnIsoTDat4
     Private Sub PasteTreat()
         Dim RowStr As String   '貼り付け処理に必要な文字列
         Dim i, ii, j, Lent, Rowlast, RowStart, RowCheck, ColumnLast As Integer
-        Dim DispClm, Datastrs(), Datastr() As String
+        Dim Datastrs(), Datastr() As String
         Dim Rowsplit As Char = Microsoft.VisualBasic.Chr(13) '行の区切り文字を文字コードで表す
         ' Tab or comma separates columns, so a value containing a comma is split into two
         ' cells.
@@ -186,7 +186,6 @@ Partial Public Class AnIsoTDat4
                     j = Jnum + ii
                     'loop over columns
                     If j <= ColumnLast And j > 0 Then
-                        DispClm = Datastr(ii)
                         DataGrid1(j, RowCheck).Value = Datastr(ii)
                     End If
                 Next
