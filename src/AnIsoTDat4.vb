@@ -125,10 +125,10 @@ Partial Public Class AnIsoTDat4
         Dim RowStr As String   '貼り付け処理に必要な文字列
         Dim i, ii, j, Lent, Rowlast, RowStart, RowCheck, ColumnLast As Integer
         Dim Datastrs(), Datastr() As String
-        Dim Rowsplit As Char = Microsoft.VisualBasic.Chr(13) '行の区切り文字を文字コードで表す
+        Dim Rowsplit As Char = ControlChars.Cr '行の区切り文字
         ' Tab or comma separates columns, so a value containing a comma is split into two
         ' cells.
-        Dim ClmSplit As Char() = {Microsoft.VisualBasic.Chr(9), ","c} '列の区切り文字（後は追加で変更可能）
+        Dim ClmSplit As Char() = {ControlChars.Tab, ","c} '列の区切り文字（後は追加で変更可能）
 
         'copy and paste
         If Not (Clipboard.ContainsData(DataFormats.Text)) Then  ' Clipboard の　text　判断
