@@ -90,6 +90,17 @@ Partial Public Class AnIsoTDat4
         DataGrid1.FirstDisplayedScrollingColumnIndex = Jnum     ' 最初に表示される列の設定
     End Sub
     '*************************************************************************
+    '  密度が数値でなければメッセージを出して False を返す
+    '  RouCheck
+    '*************************************************************************
+    Private Function RouCheck() As Boolean
+        If Not IsNumeric(TextBox1.Text) Then
+            MsgBox("密度が数値ではありません！", , "データエラー")
+            Return False
+        End If
+        Return True
+    End Function
+    '*************************************************************************
     '  画面上の材料定数をk番目の配列に格納
     '  MDatStore
     '*************************************************************************
@@ -135,10 +146,7 @@ Partial Public Class AnIsoTDat4
             MsgBox("クリップボードのデータ形式が違います！", , "データエラー")
             Exit Sub
         End If
-        If Not IsNumeric(TextBox1.Text) Then                    ' 密度が数値でなければ格納しない
-            MsgBox("密度が数値ではありません！", , "データエラー")
-            Exit Sub
-        End If
+        If Not RouCheck() Then Exit Sub                         ' 密度が数値でなければ格納しない
         ' Turn CRLF and LF line ends into CR, the single row separator used by the split below.
         RowStr = Clipboard.GetText().Replace(vbCrLf, vbCr).Replace(vbLf, vbCr)  ' 貼り付けた文字列
 
@@ -199,10 +207,7 @@ Partial Public Class AnIsoTDat4
     ' 
     '*************************************************************************
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If Not IsNumeric(TextBox1.Text) Then                    ' 密度が数値でなければ格納しない
-            MsgBox("密度が数値ではありません！", , "データエラー")
-            Exit Sub
-        End If
+        If Not RouCheck() Then Exit Sub                         ' 密度が数値でなければ格納しない
         MDatStore(KSmat)        ' データを配列に格納
 
         ' After the last material, control returns to AnIsoTDat1.
